@@ -7,7 +7,7 @@ Public Class Form1
 
         ''ＭＹＳＱＬ連線
         Dim conn As New MySqlConnection()
-        conn.ConnectionString = "server=dbserver.example;" + "Database=gps; " + "User=root;" + "Password=YOUR_DB_PASSWORD"
+        conn.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
 
 
         Button1.Enabled = False
@@ -102,7 +102,7 @@ Public Class Form1
 
         ''ＭＹＳＱＬ連線
         Dim conn As New MySqlConnection()
-        conn.ConnectionString = "server=dbserver.example;" + "Database=gps; " + "User=root;" + "Password=YOUR_DB_PASSWORD"
+        conn.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
 
         Button2.Enabled = False
 

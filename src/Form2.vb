@@ -34,6 +34,7 @@ Public Class Form2
 
 
         Call InitializeDataGridView()
+        Call InitializeContextMenu()
         Call button1_Click(Nothing, Nothing)
     End Sub
 
@@ -159,7 +160,7 @@ Public Class Form2
         Dim myConnection As New MySqlConnection
 
 
-        myConnection.ConnectionString = "server=database.example;Database=gps; User=root;Password=YOUR_PASSWORD"
+        myConnection.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
 
         Try
             myConnection.Open()
@@ -376,14 +377,14 @@ Public Class Form2
         If gLanguageType = "C" Then
             Form6.Text = "輸出報表"
             Form6.GroupBox1.Text = "設定檔案路徑及檔名"
-            Form6.Label5.Text = "檔案路徑"
-            Form6.Label6.Text = "檔名"
+            Form6.Label15.Text = "檔案路徑"
+            Form6.Label16.Text = "檔名"
             Form6.Button1.Text = "輸出 Excel 檔案"
         Else
             Form6.Text = "Output report"
             Form6.GroupBox1.Text = "Set file path and file name"
-            Form6.Label5.Text = "File path"
-            Form6.Label6.Text = "File name"
+            Form6.Label15.Text = "File path"
+            Form6.Label16.Text = "File name"
             Form6.Button1.Text = "Export Excel File"
         End If
         Form6.Show()

@@ -28,8 +28,8 @@ Public Class Form4
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Button2.Enabled = False
-        Dim ft As FtpWebRequest = WebRequest.Create("ftp://ftp.example/ftpuser/GPS/" & Trim(TextBox2.Text))
-        ft.Credentials = New NetworkCredential("ftpuser", "<FTP_PASSWORD>")
+        Dim ft As FtpWebRequest = WebRequest.Create(ConfigurationManager.AppSettings("FtpFolder") & Trim(TextBox2.Text))
+        ft.Credentials = New NetworkCredential(ConfigurationManager.AppSettings("FtpUser"), ConfigurationManager.AppSettings("FtpPassword"))
         ft.Method = WebRequestMethods.Ftp.UploadFile
         Dim pct As Integer
         Dim readlen As Integer

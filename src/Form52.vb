@@ -37,6 +37,7 @@ Public Class Form52
         Label5.Text = res.GetString("Label5.Text")
         ' The grid must have its eight columns before the first search adds rows of eight values.
         Call InitializeDataGridView()
+        Call InitializeContextMenu()
         ' The form opens with results already listed, using the starting filter values.
         Call button1_Click(Nothing, Nothing)
 
@@ -155,7 +156,7 @@ Public Class Form52
         Dim have_where As Boolean = False
         Dim Selectclause As String
         Using myConnection As New MySqlConnection
-            myConnection.ConnectionString = "server=gpsdb.example;Database=gps; User=root;Password=<password>"
+            myConnection.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
 
             Try
                 myConnection.Open()

@@ -74,7 +74,6 @@ Partial Class Form6
         Me.Button1.TabIndex = 0
         Me.Button1.Text = "Output report"
         Me.Button1.UseVisualStyleBackColor = False
-        Me.Button1.Visible = False
         '
         'ProgressBar1
         '

@@ -34,7 +34,7 @@ Public Class Form6
         Dim cond As String = ""
         Dim firstWhere As Boolean = False
         cnn = New MySqlConnection()
-        cnn.ConnectionString = "server=dbserver.example;Database=gps; User=root;Password=<password>"
+        cnn.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
         Dim app1 As New Microsoft.Office.Interop.Excel.Application
         Dim aa As Object
 
