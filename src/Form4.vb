@@ -15,7 +15,7 @@ Public Class Form4
             TextBox1.Text = strFileName
             TextBox2.Text = (Mid(Trim(strFileName), InStrRev(Trim(strFileName), "\") + 1))
         End If
-        If TextBox1.Text <> "" Then
+        If TextBox1.Text <> "" AndAlso File.Exists(Trim(TextBox1.Text)) Then
             Dim fileData() As Byte = File.ReadAllBytes(Trim(TextBox1.Text))
             Label6.Text = Int(fileData.Length / 1024) & " K"
         End If
@@ -44,45 +44,56 @@ Public Class Form4
             Exit Sub
         End If
 
-        Dim buf() As Byte = File.ReadAllBytes(Trim(TextBox1.Text))
-        Dim rs As Stream = ft.GetRequestStream()
-        Dim i As Integer
-        If gLanguageType = "E" Then
-            Label4.Text = "Uploading"
-        Else
-            Label4.Text = "上傳中"
-        End If
+        Try
+            Dim buf() As Byte = File.ReadAllBytes(Trim(TextBox1.Text))
+            Dim rs As Stream = ft.GetRequestStream()
+            Dim i As Integer
+            If gLanguageType = "E" Then
+                Label4.Text = "Uploading"
+            Else
+                Label4.Text = "上傳中"
+            End If
 
 
-        For i = 0 To buf.Length Step 1024
-            ProgressBar1.Value = CType(i / buf.Length * ProgressBar1.Maximum, Integer)
-            readlen = buf.Length - i
-            If readlen > 1024 Then readlen = 1024
-            If readlen > 0 Then rs.Write(buf, i, readlen)
-            pct = CType(i / buf.Length * ProgressBar1.Maximum, Integer)
-            Label4.Text = Format(pct, "###") & " %"
+            For i = 0 To buf.Length Step 1024
+                ProgressBar1.Value = CType(i / Math.Max(buf.Length, 1) * ProgressBar1.Maximum, Integer)
+                readlen = buf.Length - i
+                If readlen > 1024 Then readlen = 1024
+                If readlen > 0 Then rs.Write(buf, i, readlen)
+                pct = CType(i / Math.Max(buf.Length, 1) * ProgressBar1.Maximum, Integer)
+                Label4.Text = Format(pct, "###") & " %"
 
-            Application.DoEvents()
-        Next
-        Select Case ULCmpBtId
-            Case 1
-                gULCmpdestPath = Trim(TextBox1.Text)
-                gULCmpResult = 0
-            Case 2
-                gULCmpdestPath2 = Trim(TextBox1.Text)
-                gULCmpResult2 = 0
-            Case 3
-                gULCmpdestPath3 = Trim(TextBox1.Text)
-                gULCmpResult3 = 0
-            Case 4
-                gULCmpdestPath4 = Trim(TextBox1.Text)
-                gULCmpResult4 = 0
-            Case 5
-                gULCmpdestPath5 = Trim(TextBox1.Text)
-                gULCmpResult5 = 0
-        End Select
-        rs.Close()
-        rs.Dispose()
+                Application.DoEvents()
+            Next
+            rs.Close()
+            rs.Dispose()
+            ' The server's reply to the finished upload; a refusal throws here, before success is noted.
+            ft.GetResponse().Close()
+            Select Case ULCmpBtId
+                Case 1
+                    gULCmpdestPath = Trim(TextBox1.Text)
+                    gULCmpResult = 0
+                Case 2
+                    gULCmpdestPath2 = Trim(TextBox1.Text)
+                    gULCmpResult2 = 0
+                Case 3
+                    gULCmpdestPath3 = Trim(TextBox1.Text)
+                    gULCmpResult3 = 0
+                Case 4
+                    gULCmpdestPath4 = Trim(TextBox1.Text)
+                    gULCmpResult4 = 0
+                Case 5
+                    gULCmpdestPath5 = Trim(TextBox1.Text)
+                    gULCmpResult5 = 0
+            End Select
+        Catch ex As Exception
+            ' A missing file, or a connection or upload that fails: the connection is closed, and the
+            ' button can be pressed again.
+            ft.Abort()
+            MsgBox(ex.Message)
+            Button2.Enabled = True
+            Exit Sub
+        End Try
         Label4.Text = Format(100, "###") & " %"
         If gLanguageType = "E" Then
             MsgBox("Upload finished. Press OK to return")

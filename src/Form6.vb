@@ -21,7 +21,7 @@ Public Class Form6
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim app As New Microsoft.Office.Interop.Excel.Application
+        Dim app As Microsoft.Office.Interop.Excel.Application
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
         Dim wb As Microsoft.Office.Interop.Excel.Workbook
         Dim cnn As MySqlConnection
@@ -33,6 +33,7 @@ Public Class Form6
         Dim condAll As String = ""
         Dim cond As String = ""
         Dim firstWhere As Boolean = False
+        Dim failed As Boolean = False
         cnn = New MySqlConnection()
         cnn.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
         Dim app1 As New Microsoft.Office.Interop.Excel.Application
@@ -300,6 +301,7 @@ Public Class Form6
             Else
                 MessageBox.Show("Cannot connect to database: " + ex.Message)
             End If
+            failed = True
         Finally
             cnn.Dispose()
         End Try
@@ -311,16 +313,23 @@ Public Class Form6
         ProgressBar1.Value = 100
 
         ' With the default boxes the path is "c:" + "\" + "RequestList.xls" =
-        ' "c:\RequestList.xls".
-        wb.SaveAs(TextBox9.Text + "\" + TextBox10.Text, Excel.XlFileFormat.xlWorkbookNormal, misValue, misValue, misValue, misValue, Excel.XlSaveAsAccessMode.xlExclusive, misValue, misValue, misValue, misValue, misValue)
+        ' "c:\RequestList.xls". Nothing is saved when the rows could not be read, and a folder that
+        ' is missing or can't be written is shown; either way Excel is closed and released below.
+        Try
+            If Not failed Then wb.SaveAs(TextBox9.Text + "\" + TextBox10.Text, Excel.XlFileFormat.xlWorkbookNormal, misValue, misValue, misValue, misValue, Excel.XlSaveAsAccessMode.xlExclusive, misValue, misValue, misValue, misValue, misValue)
+        Catch ex As Exception
+            failed = True
+            MessageBox.Show(ex.Message)
+        End Try
 
-        wb.Close(True, misValue, misValue)
+        wb.Close(Not failed, misValue, misValue)
         app1.Quit()
 
         ' The worksheet is released before its workbook, and the workbook before the application.
         releaseObject(ws)
         releaseObject(wb)
         releaseObject(app1)
+        If failed Then Return
 
 
         If gLanguageType = "C" Then
@@ -361,12 +370,11 @@ Public Class Form6
     End Sub
 
     ''' <summary>
-    ''' The chosen folder is copied into TextBox9 on the next timer tick, not here. It is copied
-    ''' whatever button closed the dialog.
+    ''' The chosen folder is copied into TextBox9 on the next timer tick, not here, and only when
+    ''' the dialog is closed with OK.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        FolderBrowserDialog1.ShowDialog()
-        Timer1.Start()
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then Timer1.Start()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -60,10 +60,13 @@ Public Class DetailTests
         Return detail
     End Function
 
-    <Fact>
-    Sub UploadSendsTheFileAndHandsBackThePath()
+    ' An empty file is sent as well.
+    <Theory>
+    <InlineData(5001)>
+    <InlineData(0)>
+    Sub UploadSendsTheFileAndHandsBackThePath(ByVal size As Integer)
         Dim source = Path.GetTempFileName()
-        Dim content(5000) As Byte
+        Dim content(size - 1) As Byte
         Call New Random(7).NextBytes(content)
         File.WriteAllBytes(source, content)
         Dim name = Guid.NewGuid().ToString("N") & ".pdf"
@@ -93,9 +96,16 @@ Public Class DetailTests
                                                      f.TextBox2.Text = name
                                                      f.Button2.PerformClick()
                                                      Assert.True(f.Button2.Enabled)
+                                                     ' A file that isn't there.
+                                                     f.TextBox1.Text = Path.Combine(Path.GetTempPath(), name)
+                                                     Ui.WhenModal(Ui.Reply(seen))
+                                                     f.Button2.PerformClick()
+                                                     Assert.True(f.Button2.Enabled)
                                                      f.Close()
                                                  End Sub, Ui.Reply(seen))
-                   Assert.Equal({"來源路徑及檔名為空白"}, seen)
+                   Assert.Equal(2, seen.Count)
+                   Assert.Equal("來源路徑及檔名為空白", seen(0))
+                   Assert.Contains(name, seen(1))
                    Assert.Equal(-1, HH_GPS.Common.gULCmpResult3)
                    Assert.Equal("", detail.Label3.Text)
                End Sub)

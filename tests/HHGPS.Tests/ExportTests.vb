@@ -58,4 +58,19 @@ Public Class ExportTests
         Assert.StartsWith("GP-E1" & vbTab, lines(1))
         Assert.Equal("", opened)
     End Sub
+
+    <Fact>
+    Sub ReportToAMissingFolderSaysSoAndNotThatItFinished()
+        Dim missing = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim seen As New List(Of String)
+        Ui.Run(Sub()
+                   Ui.Login(Ui.NewSupplier(), "pw", english:=True)
+                   MyProject.Forms.Form52.Button2.PerformClick()
+                   MyProject.Forms.Form6.TextBox9.Text = missing
+                   Ui.WhenModal(Ui.Reply(seen))
+                   MyProject.Forms.Form6.Button1.PerformClick()
+               End Sub)
+        Assert.Equal(1, seen.Count)
+        Assert.Contains(missing, seen(0))
+    End Sub
 End Class
