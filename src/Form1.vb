@@ -22,13 +22,11 @@ Public Class Form1
             sUserID = TextBox1.Text
 
             Dim mySelectQuery As String = "SELECT * FROM supply WhERE `1` = @userId "
-            Dim myAdapter As New MySqlDataAdapter()
             Dim mySqlcmd As New MySqlCommand()
 
             mySqlcmd.CommandText = mySelectQuery
             mySqlcmd.Connection = conn
             mySqlcmd.Parameters.AddWithValue("@userId", sUserID)
-            myAdapter.SelectCommand = mySqlcmd
             Dim myReader = mySqlcmd.ExecuteReader
 
 
@@ -114,13 +112,11 @@ Public Class Form1
             sUserID = TextBox1.Text
 
             Dim mySelectQuery As String = "SELECT * FROM supply WhERE `1` = @userId "
-            Dim myAdapter As New MySqlDataAdapter()
             Dim mySqlcmd As New MySqlCommand()
 
             mySqlcmd.CommandText = mySelectQuery
             mySqlcmd.Connection = conn
             mySqlcmd.Parameters.AddWithValue("@userId", sUserID)
-            myAdapter.SelectCommand = mySqlcmd
             Dim myReader = mySqlcmd.ExecuteReader
 
 

@@ -239,11 +239,8 @@ Public Class Form2
             adapter.SelectCommand.Parameters.AddWithValue("@field102", Label6.Text)
             reader = adapter.SelectCommand.ExecuteReader()
 
-            Dim exists As Boolean = False 'Just keep this here
             DataGridView1.Rows.Clear()
 
-            Dim i As Integer
-            i = 0
             Do While reader.Read
                 DataGridView1.Rows.Add(reader(0).ToString, _
                                        reader(1).ToString, _
@@ -253,8 +250,6 @@ Public Class Form2
                                        reader(5).ToString, _
                                  reader(6).ToString, _
                                  reader(7).ToString)
-
-                i = i + 1
             Loop
             reader.Close()
             myConnection.Close()

@@ -225,12 +225,8 @@ Public Class Form52
                 Selectclause = "Select `1`,`8`,`7`,`10`,`15`,`18`,`101`,`識別碼`  From gpsrequestform "
                 Selectclause = Selectclause + myrow
 
-                Dim queryString2 As String = Selectclause
-
-
-                Dim myAdapter As New MySqlDataAdapter
                 Dim myCommand2 As New MySqlCommand
-                myCommand2.CommandText = queryString2
+                myCommand2.CommandText = Selectclause
                 myCommand2.Connection = myConnection
                 myCommand2.Parameters.AddWithValue("@date5", TextBox5.Text)
                 myCommand2.Parameters.AddWithValue("@date6", TextBox6.Text)
@@ -245,21 +241,17 @@ Public Class Form52
                 ' "AS Coating" and "AS液".
                 myCommand2.Parameters.AddWithValue("@like34", "%" + ComboBox1.Text + "%")
                 myCommand2.Parameters.AddWithValue("@label6", Label6.Text)
-                myAdapter.SelectCommand = myCommand2
 
 
                 Dim myData As MySqlDataReader = myCommand2.ExecuteReader()
 
-                Dim extra_column As Boolean = False
                 ' Rows are cleared only after the query has run, so a failed open or query leaves
                 ' the previous results on screen.
                 DataGridView1.Rows.Clear()
-                Dim row_num As Integer = 0
 
                 Do While myData.Read()
                     'MySqlDataReader('欄位索引)
                     DataGridView1.Rows.Add(New Object() {myData(0).ToString(), myData(1).ToString(), myData(2).ToString(), myData(3).ToString(), myData(4).ToString(), myData(5).ToString(), myData(6).ToString(), myData(7).ToString()})
-                    row_num += 1
                 Loop
 
                 myData.Close()

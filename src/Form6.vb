@@ -21,11 +21,9 @@ Public Class Form6
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim app As Microsoft.Office.Interop.Excel.Application
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
         Dim wb As Microsoft.Office.Interop.Excel.Workbook
         Dim cnn As MySqlConnection
-        Dim currdate As Date
         Dim condStr(40) As String
         Dim condVal(40) As String
         Dim j As Integer
@@ -58,9 +56,6 @@ Public Class Form6
         ws = wb.Sheets("sheet1")
 
         ProgressBar1.Value = 0
-
-        For j = 1 To 20
-        Next
 
         ProgressBar1.Value = 3
         Dim i As Integer
@@ -224,21 +219,16 @@ Public Class Form6
 
             Dim cmd1 As MySqlCommand
 
-            Dim adapter As MySqlDataAdapter
             Dim record As MySqlDataReader
 
-            adapter = New MySqlDataAdapter()
-            Dim sql As String = qrystr
-            Dim i1 As Integer
             cmd1 = New MySqlCommand()
-            cmd1.CommandText = sql
+            cmd1.CommandText = qrystr
             cmd1.Connection = cnn
             For j = 1 To 36
                 If condVal(j) IsNot Nothing Then
                     cmd1.Parameters.AddWithValue("@p" & j, condVal(j))
                 End If
             Next
-            adapter.SelectCommand = cmd1
 
             ' The first pass only counts rows to size the progress bar. The reader is closed and
             ' the command rebuilt with the same parameters before the rows are written.
@@ -253,20 +243,16 @@ Public Class Form6
             record.Close()
 
 
-            adapter = New MySqlDataAdapter()
-            Dim i2 As Integer
             cmd1 = New MySqlCommand()
-            cmd1.CommandText = sql
+            cmd1.CommandText = qrystr
             cmd1.Connection = cnn
             For j = 1 To 36
                 If condVal(j) IsNot Nothing Then
                     cmd1.Parameters.AddWithValue("@p" & j, condVal(j))
                 End If
             Next
-            adapter.SelectCommand = cmd1
 
             record = cmd1.ExecuteReader()
-            Dim eof As Boolean = False
 
 
             j = 0
