@@ -177,7 +177,7 @@ Public Class Form2
             If TextBox8.Text <> "" Then
                 data(20) = " date(`7`) <= @date7To "
             End If
-            If Val(CheckBox1.CheckState) = 1 Then
+            If CheckBox1.CheckState = CheckState.Checked Then
 
             Else
                 data(35) = "  isnull(date(`7`))  "

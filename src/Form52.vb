@@ -176,7 +176,7 @@ Public Class Form52
                 End If
                 ' When unchecked, only rows with no `7` date are kept. Combined with a from or to
                 ' bound on `7` from TextBox7 or TextBox8, no row can match.
-                If (Val(CheckBox1.CheckState) = 1) Then
+                If (CheckBox1.CheckState = CheckState.Checked) Then
                     '沒打勾表示查沒填qc落檔日的
                 Else
                     Whereclause(35) = "  isnull(date(`7`))  "
@@ -286,7 +286,7 @@ Public Class Form52
         End If
         ' MultiSelect is off and whole rows are selected, so at most one row is selected. Column 7
         ' holds the Db id passed on through gDbId.
-        gDbId = CStr(DataGridView1.SelectedRows(0).Cells(7).Value)
+        gDbId = DataGridView1.SelectedRows(0).Cells(7).Value
         Form53.Show()
     End Sub
 
@@ -305,7 +305,7 @@ Public Class Form52
     ' Handler for the shortcut menu's click event.
     Private Sub ShortcutMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         If Not clickedCell Is Nothing Then
-            Dim msg As String = CStr(clickedCell.Value)
+            Dim msg As String = clickedCell.Value
             ' The cell text is appended to the search address as it stands and opened in the
             ' default browser.
             Process.Start("http://search.msn.com/results.aspx?q=" + msg)

@@ -143,11 +143,11 @@ Public Class Form6
             End If
 
 
-            If Val(CheckBox1.CheckState) = 1 Then
+            If CheckBox1.CheckState = CheckState.Checked Then
             Else
                 ' This clause has no placeholder, so condVal(35) stays Nothing and no parameter is
                 ' bound for it. When unchecked, only rows whose date(`7`) is null are kept.
-                ' Indeterminate (2) also lands here, because only Checked equals 1.
+                ' Indeterminate also lands here, because only Checked passes the test.
                 condStr(35) = "  isnull(date(`7`))  "
             End If
 
