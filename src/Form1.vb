@@ -30,13 +30,13 @@ Public Class Form1
             Dim myReader = mySqlcmd.ExecuteReader
 
 
-            Dim bExit As Boolean = False
+            Dim bMatched As Boolean = False
             While myReader.Read()
 
                 If myReader(1).ToString = TextBox1.Text Then
 
                     If myReader(8).ToString = TextBox2.Text Then
-                        bExit = True
+                        bMatched = True
 
                     End If
                 End If
@@ -44,7 +44,7 @@ Public Class Form1
 
             End While
 
-            If bExit = True Then
+            If bMatched = True Then
 
                 Module1.gSupplierID = TextBox1.Text
 
@@ -120,13 +120,13 @@ Public Class Form1
             Dim myReader = mySqlcmd.ExecuteReader
 
 
-            Dim bExit As Boolean = False
+            Dim bMatched As Boolean = False
             While myReader.Read()
 
                 If myReader(1).ToString = TextBox1.Text Then
 
                     If myReader(8).ToString = TextBox2.Text Then
-                        bExit = True
+                        bMatched = True
 
                     End If
                 End If
@@ -134,7 +134,7 @@ Public Class Form1
 
             End While
 
-            If bExit = True Then
+            If bMatched = True Then
                 Form52.Label6.Text = TextBox1.Text
 
                 Form52.Label13.Text = "E"

@@ -151,7 +151,7 @@ Public Class Form52
     Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         '--傳統作法
         Dim Whereclause(40) As String
-        Dim myrow As String = ""
+        Dim condition_sql As String = ""
         Dim Whereclause1 As String = ""
         Dim have_where As Boolean = False
         Dim Selectclause As String
@@ -215,15 +215,15 @@ Public Class Form52
                 Next i
 
                 If Whereclause1 <> "" Then
-                    myrow = Whereclause1 + " Order by `1` "
+                    condition_sql = Whereclause1 + " Order by `1` "
                 Else
-                    myrow = " Order by `1` "
+                    condition_sql = " Order by `1` "
                 End If
                 ' The column order here must match the eight grid columns set up in
                 ' InitializeDataGridView, and the double-click handler reads the Db id from
                 ' position 7.
                 Selectclause = "Select `1`,`8`,`7`,`10`,`15`,`18`,`101`,`識別碼`  From gpsrequestform "
-                Selectclause = Selectclause + myrow
+                Selectclause = Selectclause + condition_sql
 
                 Dim myCommand2 As New MySqlCommand
                 myCommand2.CommandText = Selectclause
@@ -305,10 +305,10 @@ Public Class Form52
     ' Handler for the shortcut menu's click event.
     Private Sub ShortcutMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         If Not clickedCell Is Nothing Then
-            Dim msg As String = clickedCell.Value
+            Dim txt As String = clickedCell.Value
             ' The cell text is appended to the search address as it stands and opened in the
             ' default browser.
-            Process.Start("http://search.msn.com/results.aspx?q=" + msg)
+            Process.Start("http://search.msn.com/results.aspx?q=" + txt)
         End If
     End Sub
 

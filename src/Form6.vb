@@ -35,7 +35,7 @@ Public Class Form6
         cnn = New MySqlConnection()
         cnn.ConnectionString = ConfigurationManager.ConnectionStrings("gps").ConnectionString
         Dim app1 As New Microsoft.Office.Interop.Excel.Application
-        Dim aa As Object
+        Dim shellApp As Object
 
 
         If app1 Is Nothing Then
@@ -338,10 +338,10 @@ Public Class Form6
 
             Case MsgBoxResult.Yes
 
-                aa = CreateObject("Shell.Application")
+                shellApp = CreateObject("Shell.Application")
 
-                aa.Open(TextBox9.Text + "\" + TextBox10.Text)
-                aa = Nothing
+                shellApp.Open(TextBox9.Text + "\" + TextBox10.Text)
+                shellApp = Nothing
 
         End Select
         ProgressBar1.Value = 0
