@@ -29,7 +29,6 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbook
         Private ReadOnly sheet As New Worksheet
-        Private savedPath As String
 
         Public ReadOnly Property Sheets(ByVal Index As Object) As Worksheet
             Get
@@ -44,13 +43,12 @@ Namespace Microsoft.Office.Interop.Excel
                           Optional ByVal AccessMode As Object = Nothing, Optional ByVal ConflictResolution As Object = Nothing,
                           Optional ByVal AddToMru As Object = Nothing, Optional ByVal TextCodepage As Object = Nothing,
                           Optional ByVal TextVisualLayout As Object = Nothing, Optional ByVal Local As Object = Nothing)
-            savedPath = CStr(Filename)
-            File.WriteAllText(savedPath, sheet.Cells.ToText(), Encoding.UTF8)
+            File.WriteAllText(CStr(Filename), sheet.Cells.ToText(), Encoding.UTF8)
         End Sub
 
+        ' Form6 writes every cell before SaveAs, so there is nothing left to save on Close.
         Public Sub Close(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal Filename As Object = Nothing,
                          Optional ByVal RouteWorkbook As Object = Nothing)
-            If SaveChanges IsNot Nothing AndAlso CBool(SaveChanges) AndAlso savedPath IsNot Nothing Then SaveAs(savedPath)
         End Sub
     End Class
 
