@@ -62,7 +62,6 @@ Public Class Form4
                 If readlen > 0 Then rs.Write(buf, i, readlen)
                 pct = CType(i / Math.Max(buf.Length, 1) * ProgressBar1.Maximum, Integer)
                 Label4.Text = Format(pct, "###") & " %"
-
                 Application.DoEvents()
             Next
             rs.Close()
